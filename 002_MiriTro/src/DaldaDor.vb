@@ -253,7 +253,6 @@ Partial Public Class DaldaDor
         Me.TabPage1.Controls.Add(Me.lnkLock)
         Me.TabPage1.Controls.Add(Me.lnkWizard)
         Me.TabPage1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.TabPage1.ImageKey = "wi0054-48.gif"
         Me.TabPage1.Location = New System.Drawing.Point(4, 26)
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
