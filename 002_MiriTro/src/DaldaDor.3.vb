@@ -18,6 +18,74 @@ Partial Public Class DaldaDor
     '##################################################################################################
 
 #Region "Optimization Settings"
+    ''' <summary>
+    ''' Step 2's checked radio in its order on the form: Automatic is mode 0, Optimization Mode 1 to 5
+    ''' are modes 1 to 5.
+    ''' </summary>
+    Private Function ModeButtons() As RadioButton()
+        Return New RadioButton() {rbOptAuto, rbOpt1, rbOpt2, rbOpt3, rbOpt4, rbOpt5}
+    End Function
+
+    Private Sub ListSettings(ByVal settings As ArrayList)
+        lvSettings.Items.Clear()
+        For Each setting As RegSet In settings
+            lvSettings.Items.Add(New ListViewItem(New String() {setting.GetName, setting.GetValue.ToString}))
+        Next
+    End Sub
+
+    Private Sub ShowInfo(ByVal text As String)
+        lbInfo.Text = text
+        lbInfo.AutoSize = True
+        lbInfo.Left = Panel1.Width - lbInfo.Width - 6
+        lbInfo.Visible = True
+    End Sub
+
+    Private Sub btOptimize_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btOptimize.Click
+        Using dialog As New MsgOptimizing
+            dialog.Show()
+            dialog.MoveIn()
+            optimalSet = S_Optimize_Orig(Array.FindIndex(ModeButtons(), Function(rb) rb.Checked))
+            dialog.SetStatus("Maximum Transmission Unit: " & optimalSet.InternetMTU.GetValue)
+            ListSettings(optimalSet.Return_Settings_All())
+            dialog.FadeOut()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The program is not activated, so only the demo save (the first seven settings) is written.
+    ''' </summary>
+    Private Sub btApplyChanges_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btApplyChanges.Click
+        If optimalSet Is Nothing Then
+            ShowInfo("Optimize first: nothing to apply.")
+        ElseIf optimalSet.Save_Settings_Demo() Then
+            ShowInfo("Optimized settings applied.")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Reads the current settings and names the first connection type, PPPoE choice and mode whose
+    ''' optimization they match.
+    ''' </summary>
+    Private Sub btAnalyze_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btAnalyze.Click, btWizAnalyze.Click, VewCurrentSettingsToolStripMenuItem.Click
+        currentSet = New GlobalSettings(True)
+        currentSet.Load_Descriptions()
+        ListSettings(currentSet.Return_Settings())
+        For connectionType As Integer = 0 To cbConnection.Items.Count - 1
+            For Each PPPoE As Boolean In New Boolean() {False, True}
+                For mode As Integer = 0 To 5
+                    If currentSet.CompareSettings(Verify_Optimization(mode, connectionType, PPPoE)) Then
+                        ShowInfo(cbConnection.Items(connectionType) & If(PPPoE, " (PPPoE)", "") & ", " & ModeButtons()(mode).Text)
+                        Return
+                    End If
+                Next
+            Next
+        Next
+        ShowInfo("No optimization mode matches.")
+    End Sub
+
+    Private Sub btExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btExit.Click, ExitToolStripMenuItem.Click
+        Close()
+    End Sub
 #End Region
 
 #Region "Original algorithm"
