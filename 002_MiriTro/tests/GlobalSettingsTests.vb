@@ -39,7 +39,7 @@ Public Class GlobalSettingsTests
         Next
         copy.TcpWindowSize.SetValue(99)
         Assert.Equal(1.0, original.TcpWindowSize.GetValue())
-        Assert.True(copy - original = False)
+        Assert.False(copy - original)
     End Sub
 
     <Fact>
