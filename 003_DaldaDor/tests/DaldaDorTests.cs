@@ -1,9 +1,11 @@
 using System;
 using System.Collections;
+using System.Collections.Concurrent;
 using System.Drawing;
 using System.IO;
 using System.Net;
 using System.Reflection;
+using System.Runtime.ExceptionServices;
 using System.Threading;
 using System.Windows.Forms;
 using DaldaDor;
@@ -54,27 +56,62 @@ class LocalServer : IDisposable
     }
 }
 
+/// <summary>
+/// Runs test bodies one after another on a single thread of their own, as the program runs on its
+/// one UI thread. Mono's WindowsFormsSynchronizationContext posts through one control that it makes
+/// on the first thread that creates a control; xunit runs tests on whatever thread it has, so
+/// WebClient's events would go to a thread that nobody pumps any more.
+/// </summary>
+static class UiThread
+{
+    static readonly BlockingCollection<Action> work = new BlockingCollection<Action>();
+
+    static UiThread()
+    {
+        var thread = new Thread(() => { foreach (var body in work.GetConsumingEnumerable()) body(); }) { IsBackground = true };
+        thread.SetApartmentState(ApartmentState.STA);
+        thread.Start();
+    }
+
+    public static void Run(Action body)
+    {
+        Exception error = null;
+        using (var done = new ManualResetEventSlim())
+        {
+            work.Add(() => { try { body(); } catch (Exception ex) { error = ex; } done.Set(); });
+            done.Wait();
+        }
+        if (error != null) ExceptionDispatchInfo.Capture(error).Throw();
+    }
+}
+
 public class SpeedTestWindowTests
 {
     [Fact]
     public void RunCompletesAndTurnsTheChartToItsStatistics()
     {
-        using (var server = new LocalServer(2 * 1024 * 1024, 64 * 1024, 30))
-        using (var window = new SpeedTestWindow(server.Url))
+        UiThread.Run(() =>
         {
-            window.Show();
-            LocalServer.PumpUntil(() => window.result.Text != "");
-            Assert.True(window.chart.Count > 1);
-            Assert.Equal(window.chart.Count, window.chart.ChartStats().nCount);
-            Assert.Contains("KB/s", window.result.Text);
-        }
+            using (var server = new LocalServer(2 * 1024 * 1024, 64 * 1024, 30))
+            using (var window = new SpeedTestWindow(server.Url))
+            {
+                window.Show();
+                LocalServer.PumpUntil(() => window.result.Text != "");
+                Assert.True(window.chart.Count > 1);
+                Assert.Equal(window.chart.Count, window.chart.ChartStats().nCount);
+                Assert.Contains("KB/s", window.result.Text);
+            }
+        });
     }
 
     [Fact]
     public void MalformedUrlFailsWithTheTestMessage()
     {
-        var ex = Assert.Throws<Exception>(() => new SpeedTestWindow("not a url"));
-        Assert.Equal("Error creating test.", ex.Message);
+        UiThread.Run(() =>
+        {
+            var ex = Assert.Throws<Exception>(() => new SpeedTestWindow("not a url"));
+            Assert.Equal("Error creating test.", ex.Message);
+        });
     }
 }
 
@@ -83,33 +120,39 @@ public class clsTestSpeedTests
     [Fact]
     public void DownloadEndsWithProgress100AndAllKilobytes()
     {
-        const int size = 300 * 1024;
-        using (var server = new LocalServer(size, 32 * 1024, 5))
+        UiThread.Run(() =>
         {
-            var test = new clsTestSpeed(server.Url, Path.GetTempFileName());
-            bool completed = false;
-            test.OnCompleted += t => completed = true;
-            test.Start();
-            LocalServer.PumpUntil(() => completed);
-            Assert.Equal(100, test.Progress);
-            Assert.Equal(size / 1024, test.KiloBytesReceived);
-        }
+            const int size = 300 * 1024;
+            using (var server = new LocalServer(size, 32 * 1024, 5))
+            {
+                var test = new clsTestSpeed(server.Url, Path.GetTempFileName());
+                bool completed = false;
+                test.OnCompleted += t => completed = true;
+                test.Start();
+                LocalServer.PumpUntil(() => completed);
+                Assert.Equal(100, test.Progress);
+                Assert.Equal(size / 1024, test.KiloBytesReceived);
+            }
+        });
     }
 
     [Fact]
     public void StopEndsASlowDownloadEarly()
     {
-        using (var server = new LocalServer(1024 * 1024, 16 * 1024, 100))
+        UiThread.Run(() =>
         {
-            var test = new clsTestSpeed(server.Url, Path.GetTempFileName());
-            bool completed = false;
-            test.OnCompleted += t => completed = true;
-            test.Start();
-            LocalServer.PumpUntil(() => test.KiloBytesReceived > 0);
-            test.Stop();
-            LocalServer.PumpUntil(() => completed);
-            Assert.True(test.KiloBytesReceived < 1024);
-        }
+            using (var server = new LocalServer(1024 * 1024, 16 * 1024, 100))
+            {
+                var test = new clsTestSpeed(server.Url, Path.GetTempFileName());
+                bool completed = false;
+                test.OnCompleted += t => completed = true;
+                test.Start();
+                LocalServer.PumpUntil(() => test.KiloBytesReceived > 0);
+                test.Stop();
+                LocalServer.PumpUntil(() => completed);
+                Assert.True(test.KiloBytesReceived < 1024);
+            }
+        });
     }
 }
 
@@ -173,50 +216,62 @@ public class CoolChartTests
     [Fact]
     public void HistoryKeepsAtMostMaxHistoryValues()
     {
-        var chart = new CoolChart();
-        for (int i = 0; i < 2005; i++) chart.AddValueSilent(i);
-        Assert.Equal(2000, chart.Count);
-        Assert.Equal(5, (int)chart.GetHistory[0]);
+        UiThread.Run(() =>
+        {
+            var chart = new CoolChart();
+            for (int i = 0; i < 2005; i++) chart.AddValueSilent(i);
+            Assert.Equal(2000, chart.Count);
+            Assert.Equal(5, (int)chart.GetHistory[0]);
+        });
     }
 
     [Fact]
     public void HistoryCleanFirstsDropsLeadingZerosAndTheFirstReading()
     {
-        var chart = new CoolChart();
-        foreach (int v in new[] { 0, 0, 35, 400 }) chart.AddValue(v);
-        chart.HistoryCleanFirsts();
-        Assert.Equal(new ArrayList { 400 }, chart.GetHistory);
-        chart.AddValueNoHistory(7);
-        Assert.Equal(1, chart.Count);
+        UiThread.Run(() =>
+        {
+            var chart = new CoolChart();
+            foreach (int v in new[] { 0, 0, 35, 400 }) chart.AddValue(v);
+            chart.HistoryCleanFirsts();
+            Assert.Equal(new ArrayList { 400 }, chart.GetHistory);
+            chart.AddValueNoHistory(7);
+            Assert.Equal(1, chart.Count);
+        });
     }
 
     [Fact]
     public void StatsViewNeedsTwoValues()
     {
-        var chart = new CoolChart();
-        chart.Size = new Size(400, 200);
-        chart.AddValue(10);
-        chart.DrawStats(true);
-        chart.DrawToBitmap(new Bitmap(400, 200), new Rectangle(0, 0, 400, 200));
-        Assert.False(StatsOn(chart));
+        UiThread.Run(() =>
+        {
+            var chart = new CoolChart();
+            chart.Size = new Size(400, 200);
+            chart.AddValue(10);
+            chart.DrawStats(true);
+            chart.DrawToBitmap(new Bitmap(400, 200), new Rectangle(0, 0, 400, 200));
+            Assert.False(StatsOn(chart));
 
-        chart.AddValue(20);
-        chart.DrawStats(true);
-        chart.DrawToBitmap(new Bitmap(400, 200), new Rectangle(0, 0, 400, 200));
-        Assert.True(StatsOn(chart));
-        Assert.NotNull(chart.screenshotStats());
+            chart.AddValue(20);
+            chart.DrawStats(true);
+            chart.DrawToBitmap(new Bitmap(400, 200), new Rectangle(0, 0, 400, 200));
+            Assert.True(StatsOn(chart));
+            Assert.NotNull(chart.screenshotStats());
+        });
     }
 
     [Fact]
     public void RunStatsReportsProgressFrom0To100()
     {
-        var chart = new CoolChart();
-        chart.Size = new Size(400, 200);
-        for (int i = 1; i <= 5; i++) chart.AddValue(i);
-        var progress = new ArrayList();
-        chart.OnStatsProgress += p => progress.Add(p);
-        chart.RunStats();
-        Assert.Equal(new ArrayList { 0, 25, 50, 75, 100 }, progress);
+        UiThread.Run(() =>
+        {
+            var chart = new CoolChart();
+            chart.Size = new Size(400, 200);
+            for (int i = 1; i <= 5; i++) chart.AddValue(i);
+            var progress = new ArrayList();
+            chart.OnStatsProgress += p => progress.Add(p);
+            chart.RunStats();
+            Assert.Equal(new ArrayList { 0, 25, 50, 75, 100 }, progress);
+        });
     }
 }
 
@@ -225,19 +280,25 @@ public class GaugeTests
     [Fact]
     public void ValueAboveTheMaximumIsClamped()
     {
-        var gauge = new Gauge();
-        gauge.Value = 250;
-        Assert.Equal(100, gauge.Value);
+        UiThread.Run(() =>
+        {
+            var gauge = new Gauge();
+            gauge.Value = 250;
+            Assert.Equal(100, gauge.Value);
+        });
     }
 
     [Fact]
     public void SpringAnimationRunsUntilTheNeedleArrives()
     {
-        var gauge = new Gauge();
-        gauge.Size = new Size(200, 200);
-        gauge.isSpring = true;
-        gauge.Value = 30;
-        Assert.True(gauge.isBusy);
-        LocalServer.PumpUntil(() => !gauge.isBusy);
+        UiThread.Run(() =>
+        {
+            var gauge = new Gauge();
+            gauge.Size = new Size(200, 200);
+            gauge.isSpring = true;
+            gauge.Value = 30;
+            Assert.True(gauge.isBusy);
+            LocalServer.PumpUntil(() => !gauge.isBusy);
+        });
     }
 }
