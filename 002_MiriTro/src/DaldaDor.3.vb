@@ -33,10 +33,15 @@ Partial Public Class DaldaDor
         Next
     End Sub
 
+    ''' <summary>
+    ''' Shows the text at the bottom of the top panel, between the top logo and the help picture,
+    ''' wrapped to fit there.
+    ''' </summary>
     Private Sub ShowInfo(ByVal text As String)
+        lbInfo.AutoSize = False
         lbInfo.Text = text
-        lbInfo.AutoSize = True
-        lbInfo.Left = Panel1.Width - lbInfo.Width - 6
+        lbInfo.Size = TextRenderer.MeasureText(text, lbInfo.Font, New Size(picHelp.Left - picTopLogo.Right - 6, 0), TextFormatFlags.WordBreak)
+        lbInfo.Location = New Point(picHelp.Left - lbInfo.Width - 3, Panel1.Height - lbInfo.Height - 2)
         lbInfo.Visible = True
     End Sub
 

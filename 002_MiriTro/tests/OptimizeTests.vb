@@ -43,6 +43,8 @@ Public Class OptimizeTests
                     Else
                         Assert.Equal(expected, main.lbInfo.Text)
                     End If
+                    Assert.InRange(main.lbInfo.Left, main.picTopLogo.Right, main.picHelp.Left - main.lbInfo.Width)
+                    Assert.InRange(main.lbInfo.Top, 0, main.Panel1.Height - main.lbInfo.Height)
                 Next
             Next
         Next
