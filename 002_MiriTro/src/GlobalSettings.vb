@@ -183,17 +183,16 @@ Public Class GlobalSettings
                     Key = basekey.OpenSubKey("SYSTEM\CurrentControlSet\Services\Tcpip\Parameters\Interfaces\" & netInterface.Id)
 
                     If Key IsNot Nothing Then
-                        ' IPAddress is a multi-string value and only its first entry is used. If
-                        ' the value is absent, indexing it throws into the Catch below, which ends
-                        ' the scan.
-                        adapterIP = Key.GetValue("IPAddress")(0).ToString
+                        ' IPAddress is a multi-string value and only its first entry is used. An
+                        ' absent value reads as one empty entry.
+                        adapterIP = Key.GetValue("IPAddress", New String() {""})(0).ToString
 
                         If adapterIP = "" Then
-                            ' An empty first IPAddress entry falls back to the autoconfiguration
-                            ' address.
-                            adapterIP = Key.GetValue("IPAutoconfigurationAddress").ToString
+                            ' An empty or absent IPAddress falls back to the autoconfiguration
+                            ' address, which is empty when it is absent too.
+                            adapterIP = Key.GetValue("IPAutoconfigurationAddress", "").ToString
                         End If
-
+                        Key.Close()
                     End If
 
                 End If
@@ -227,10 +226,12 @@ BYPASS:
     Private Shared prefixes As Char() = {" "c, "K"c, "M"c, "G"c}
 
     ''' <summary>
-    ''' val must be at least 1 and below 1e12, so that p/3 stays between 0 and 3, the valid indexes
-    ''' of prefixes.
+    ''' val must be below 1e12, so that p/3 stays at most 3, the last index of prefixes. A speed
+    ''' below 1, as a disconnected adapter reports, is unknown and gives an empty string, as the
+    ''' registry scan's adapters have.
     ''' </summary>
     Private Shared Function FormatSpeed(ByVal val As Double, ByVal unit As String) As String
+        If val < 1 Then Return ""
         ' Rounds down to a power of 1000. For example, 100,000,000 gives Log10 8, p 6, prefix M
         ' and v 100, so the result is "100.0Mbps". 1,000,000,000 gives "1.0Gbps".
         Dim p As Integer = CInt(Math.Floor(Math.Log10(val) / 3) * 3)
@@ -306,19 +307,21 @@ BYPASS:
                                 Key = basekey.OpenSubKey("SYSTEM\CurrentControlSet\Services\Tcpip\Parameters\Adapters\" & adapterKey)
                                 If Not Key Is Nothing Then
                                     ' IpConfig is a multi-string naming a key under Services. Its
-                                    ' first entry is used and stored as the adapter's IpConfig.
-                                    Dim IPconf As String = Key.GetValue("IpConfig")(0).ToString
+                                    ' first entry is used and stored as the adapter's IpConfig;
+                                    ' an absent value reads as Nothing and the adapter is skipped.
+                                    Dim IPconf As String = CStr(Key.GetValue("IpConfig", New String() {Nothing})(0))
                                     If Not IPconf Is Nothing Then
                                         Name = ""
 
                                         ' Registry.GetValue returns the default "" when the Name
-                                        ' value is absent.
-                                        Name = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Network\" & NetworkAdaptersID & "\" & adapterKey & "\Connection", "Name", "").ToString
+                                        ' value is absent, and Nothing when the Connection key is;
+                                        ' CStr takes both.
+                                        Name = CStr(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Network\" & NetworkAdaptersID & "\" & adapterKey & "\Connection", "Name", ""))
 
                                         Key = basekey.OpenSubKey("SYSTEM\CurrentControlSet\Services\" & IPconf)
                                         IPAddress = ""
                                         If Not Key Is Nothing Then
-                                            IPAddress = Key.GetValue("IPAddress")(0).ToString
+                                            IPAddress = Key.GetValue("IPAddress", New String() {""})(0).ToString
                                         End If
                                         adapter = New NetworkAdapter(adapterName, Name, adapterKey, IPconf, IPAddress, "")
                                         AddAdapter(adapter)
@@ -748,12 +751,13 @@ BYPASS:
     ''' <summary>
     ''' Walks Return_Settings_All of g1 by index and requires the same name and value at each
     ''' position in g2. Adapter settings follow the global ones in adapter order, so the same
-    ''' adapters found in a different order compare unequal. The loop length comes from g1 alone: g2
-    ''' needs at least as many entries, and any extra entries in g2 are never checked.
+    ''' adapters found in a different order compare unequal, and so do lists of different lengths,
+    ''' as when one side found more adapters.
     ''' </summary>
     Public Overloads Shared Operator =(ByVal g1 As GlobalSettings, ByVal g2 As GlobalSettings) As Boolean
         Dim Bool As Boolean = False
 
+        If g1.Return_Settings_All.Count <> g2.Return_Settings_All.Count Then Return False
         For i As Integer = 0 To g1.Return_Settings_All.Count - 1
             Dim Name1 As String = DirectCast(g1.Return_Settings_All()(i), RegSet).GetName
             Dim Value1 As Double = DirectCast(g1.Return_Settings_All()(i), RegSet).GetValue
@@ -796,7 +800,9 @@ BYPASS:
         g1.SessionKeepAlive.GetValue = g2.SessionKeepAlive.GetValue Then
 
             If g1.AdaptersNumber = g2.AdaptersNumber Then
-                For index As Integer = 0 To g1.NetworkAdapters.Length - 1
+                ' Equal when neither side found an adapter.
+                Bool = True
+                For index As Integer = 0 To g1.AdaptersNumber - 1
                     If g1.NetworkAdapters(index).AdapterSettings.MTU.GetValue = g2.NetworkAdapters(index).AdapterSettings.MTU.GetValue And _
                        g1.NetworkAdapters(index).AdapterSettings.TcpWindowSizeAdapter.GetValue = g2.NetworkAdapters(index).AdapterSettings.TcpWindowSizeAdapter.GetValue And _
                        g1.NetworkAdapters(index).AdapterSettings.NonBestEffortLimitAdapter.GetValue = g2.NetworkAdapters(index).AdapterSettings.NonBestEffortLimitAdapter.GetValue And _

@@ -67,10 +67,23 @@ Public Class GlobalSettingsTests
         g3.NetworkAdapters(0).IPAddress = "192.0.2.1"
         Assert.True(g1 = g3)
         Assert.False(g1 - g3)
+
+        Dim none1 As GlobalSettings = TestRegistry.Numbered(1), none2 As GlobalSettings = TestRegistry.Numbered(1)
+        none1.NetworkAdapters = Nothing
+        none2.NetworkAdapters = Nothing
+        Assert.True(none1 - none2)
+        Assert.False(g1 = none1)
+        Assert.False(none1 = g1)
     End Sub
 
     <Fact>
     Public Sub AdaptersAreThisMachinesInterfaces()
+        ' An interface with no address of its own is looked up under Interfaces; a key there
+        ' without an IPAddress value must not end the scan.
+        TestRegistry.Clear()
+        For Each n As NetworkInterface In NetworkInterface.GetAllNetworkInterfaces()
+            Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Services\Tcpip\Parameters\Interfaces\" & n.Id).Close()
+        Next
         Dim expected = NetworkInterface.GetAllNetworkInterfaces().Where(Function(n) n.GetIPProperties().GetIPv4Properties() IsNot Nothing).Select(Function(n) n.Id)
         Dim listed = New GlobalSettings().NetworkAdapters.Select(Function(a) a.NetCfgId)
         Assert.Equal(expected, listed)
