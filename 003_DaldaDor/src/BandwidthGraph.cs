@@ -36,8 +36,11 @@ namespace DaldaDor
         private void BandwidthGraph_Resize(object sender, EventArgs e)
         {
             // Paint copies the bitmap unscaled at 0,0, so it has to be replaced whenever the
-            // control size changes.
-            tmpBMP = new Bitmap(this.Width, this.Height);
+            // control size changes. The old one, if any (InitializeComponent's scaling resizes
+            // before the constructor makes one), is released, and the new one is at least 1 x 1,
+            // as a Bitmap can't be empty.
+            if (tmpBMP != null) tmpBMP.Dispose();
+            tmpBMP = new Bitmap(Math.Max(1, this.Width), Math.Max(1, this.Height));
             w = this.Width - 1;
             h = this.Height - 1;
         }

@@ -129,7 +129,8 @@ namespace DaldaDor
         }
 
         /// <summary>
-        /// Returns the live bitmap itself. Later paints change it, and a resize replaces it.
+        /// Returns the live bitmap itself. Later paints change it, and a resize replaces and
+        /// releases it.
         /// </summary>
         public Image screenshot()
         {
@@ -344,9 +345,21 @@ namespace DaldaDor
         protected override void OnResize(EventArgs eventargs)
         {
             base.OnResize(eventargs);
-            // OnPaint draws through g, which exists only after this has run.
-            tempBMP=new Bitmap(ClientSize.Width,ClientSize.Height);
+            // OnPaint draws through g, which exists only after this has run. The bitmap is at
+            // least 1 x 1, as a Bitmap can't be empty, and the previous one is released.
+            if (g != null)
+            {
+                g.Dispose();
+                tempBMP.Dispose();
+            }
+            tempBMP=new Bitmap(Math.Max(1, ClientSize.Width),Math.Max(1, ClientSize.Height));
             g = Graphics.FromImage(tempBMP);
+            // A stats overlay cached at the old size is drawn again for the new layout.
+            if (drawStatsBMP != null)
+            {
+                drawStatsBMP.Dispose();
+                drawStatsBMP = null;
+            }
             Invalidate();
         }
         
@@ -437,12 +450,15 @@ namespace DaldaDor
                         if (xf >= wg) { xf = (int)Math.Round(wg - f.Width / 2f); }
                         if (yf < 0) { yf = 0; }
                         if (yf > hg) { yf = hg; }
-                        g.DrawString(s, fntTahoma8, new SolidBrush(ForeColor), xf, yf, sF);
+                        using (Brush textBrush = new SolidBrush(ForeColor))
+                            g.DrawString(s, fntTahoma8, textBrush, xf, yf, sF);
                     }
                     else
                     {
-                        g.FillEllipse(new SolidBrush(_ColorBuble), valX - _sizeHalf, hg - valY - _sizeHalf, 2 * _sizeHalf, 2 * _sizeHalf);
-                        g.DrawEllipse(new Pen(_ColorBubleBorder), valX - _sizeHalf, hg - valY - _sizeHalf, 2 * _sizeHalf, 2 * _sizeHalf);
+                        using (Brush bubbleBrush = new SolidBrush(_ColorBuble))
+                            g.FillEllipse(bubbleBrush, valX - _sizeHalf, hg - valY - _sizeHalf, 2 * _sizeHalf, 2 * _sizeHalf);
+                        using (Pen bubblePen = new Pen(_ColorBubleBorder))
+                            g.DrawEllipse(bubblePen, valX - _sizeHalf, hg - valY - _sizeHalf, 2 * _sizeHalf, 2 * _sizeHalf);
                     }
                 }
             }
@@ -461,7 +477,8 @@ namespace DaldaDor
             if (_drawStats)
             {
                 // Once drawn, the overlay is cached as a copy of the whole bitmap. Later paints
-                // copy that cache, so line updates under it stay hidden until DrawStats clears it.
+                // copy that cache, so line updates under it stay hidden until DrawStats or a
+                // resize clears it.
                 if (drawStatsBMP!=null)
                 {
                    g.DrawImageUnscaled(drawStatsBMP,0,0);
@@ -475,7 +492,8 @@ namespace DaldaDor
                         g.TranslateTransform(xspace, yspace);
                         SelectedItem = -1;
                         // Half-transparent black darkens the line chart beneath the bars.
-                        g.FillRectangle(new SolidBrush(Color.FromArgb(128, Color.Black)), -_sizeHalf, -_sizeHalf, wg + xBar + yspace, hg + 2 * _sizeHalf + 2);
+                        using (Brush shade = new SolidBrush(Color.FromArgb(128, Color.Black)))
+                            g.FillRectangle(shade, -_sizeHalf, -_sizeHalf, wg + xBar + yspace, hg + 2 * _sizeHalf + 2);
                         for (int i = 1; i <= NR_LEVELS - 1; i++)
                         {
                             // Rows go top-down: row 1 shows fr[NR_LEVELS - 2], the highest band,
@@ -512,6 +530,8 @@ namespace DaldaDor
                             LinearGradientBrush lgb1 = new LinearGradientBrush(new Point(0, 0), new Point(0, dy), Color.FromArgb(220, c), Color.FromArgb(255, co));
                             g.FillRectangle(lgb1, 1, y + _statsMargin, xf , dy - 2 * _statsMargin);
                             g.FillRectangle(lgb2, 1, y + _statsMargin, xf, stmar);
+                            lgb1.Dispose();
+                            lgb2.Dispose();
                             g.DrawRectangle(Pens.Black, 1, y + _statsMargin, xf , dy - 2 * _statsMargin);
                             string s0 = ((float)(statsArray.fr[NR_LEVELS - 1 - i] * 100)).ToString("##0.#") + "%";
                             SizeF f0=g.MeasureString(s0, fntTahoma9);
@@ -547,6 +567,7 @@ namespace DaldaDor
         public void DrawStats(bool ShowStatsBars)
         {
             _drawStats = ShowStatsBars;
+            if (drawStatsBMP != null) drawStatsBMP.Dispose();
             drawStatsBMP = null;
             if (_drawStats)
             {
@@ -589,8 +610,9 @@ namespace DaldaDor
         private void ResetValues()
         {
            // A fresh array, so a changed NR_VALUES takes effect. Every slot becomes -1, which
-           // marks it empty for drawing.
+           // marks it empty for drawing, and the total starts again from those slots alone.
            _values=new int[NR_VALUES+1];
+           _totValue = 0;
            for (int i = 0; i <= NR_VALUES - 1; i++)
             {
                 _values[i] = -1;

@@ -57,6 +57,8 @@ namespace DaldaDor
 
             _timer = new System.Timers.Timer();
             _timer.Interval = _timer_interval;
+            // Ticks run on the UI thread, as paints do, once the control has a handle.
+            _timer.SynchronizingObject = this;
             _timer.Elapsed += new System.Timers.ElapsedEventHandler(_timer_Elapsed);
         }
 
@@ -170,7 +172,8 @@ namespace DaldaDor
 
         public Image screenshot() // return a image of control
         {
-            // Returns the back-buffer bitmap itself, which the next paint redraws.
+            // Returns the back-buffer bitmap itself, which the next paint redraws and a resize
+            // releases.
             return tempBMP;
         }
 
@@ -238,10 +241,30 @@ namespace DaldaDor
         {
             base.OnResize(eventargs);
             // Painting draws into this bitmap through g and then copies it to the screen, so both
-            // must exist before the first paint.
-            tempBMP = new Bitmap(this.ClientSize.Width, this.ClientSize.Height);
+            // must exist before the first paint. They are at least 1 x 1, as a Bitmap can't be
+            // empty, and the previous pair is released.
+            if (g != null)
+            {
+                g.Dispose();
+                tempBMP.Dispose();
+            }
+            tempBMP = new Bitmap(Math.Max(1, this.ClientSize.Width), Math.Max(1, this.ClientSize.Height));
             g = Graphics.FromImage(tempBMP);
             this.Invalidate();
+        }
+
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing)
+            {
+                _timer.Dispose();
+                if (g != null)
+                {
+                    g.Dispose();
+                    tempBMP.Dispose();
+                }
+            }
+            base.Dispose(disposing);
         }
 
         private void _timer_Elapsed(object sender, System.Timers.ElapsedEventArgs e)

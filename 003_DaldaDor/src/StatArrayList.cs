@@ -96,6 +96,10 @@ namespace DaldaDor
 				_max=1;
 			
 			interval= (int) System.Math.Ceiling( ((double)(_max - _min) )/ ((double)_nr) );
+			// Values that are all equal leave no range to divide; they all fall in the first
+			// interval, one unit wide.
+			if (interval==0)
+				interval=1;
 
 			for(int i=0;i<=al.Count-1;i++)
 			{
@@ -165,6 +169,10 @@ namespace DaldaDor
 				_max=1;
 			
 			interval= (int) System.Math.Ceiling( ((double)(_max - _min) )/ ((double)_nr) );
+			// Values that are all equal leave no range to divide; they all fall in the first
+			// interval, one unit wide.
+			if (interval==0)
+				interval=1;
 
 			for(int i=0;i<=al.Count-1;i++)
 			{
@@ -231,10 +239,10 @@ namespace DaldaDor
 			for( j=0;j<=_nr-1;j++)
 			{
 				
-				// The median interval is the first where the running count reaches Count/2. With
-				// Count 10, fa {2,5,3}, interval 10 and min 0, this picks j=1 and gives 10 +
-				// 10*3/5 = 16.
-				if( (sumaF<Count/2) && ((sumaF + _fa[j])>=Count/2))
+				// The median interval is the first where the running count reaches the median's
+				// position (Count+1)/2. With Count 10, fa {2,5,3}, interval 10 and min 0, this
+				// picks j=1 and gives 10 + 10*3/5 = 16.
+				if( (sumaF<(Count+1)/2) && ((sumaF + _fa[j])>=(Count+1)/2))
 				{
 					median_index=(Count+1)/2;
 					median_interval=j;

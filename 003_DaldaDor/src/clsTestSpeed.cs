@@ -74,6 +74,7 @@ namespace DaldaDor
                 _kb_rcv = 0;
                 _kb_total = 0;
                 _kb0 = 0;
+                _duration_start = TimeSpan.Zero;
                 _sw.Reset();
                 _swi.Reset();
                 _sw.Start();
@@ -81,8 +82,11 @@ namespace DaldaDor
                 _w.DownloadFileAsync(_uri, _local);
                 _timer.Start();
             }
-            catch (Exception)
+            catch (Exception ex)
             {
+                // A download that can't start ends at once, with its error, as a failed one does.
+                _duration = _sw.Elapsed;
+                w_Completed(_w, new AsyncCompletedEventArgs(ex, false, null));
             }
         }
 
@@ -96,11 +100,9 @@ namespace DaldaDor
 
         private void w_Progress(object sender, DownloadProgressChangedEventArgs e)
         {
-            // _kb_total stays 0 until the first progress event, which then fixes the total size
-            // and the moment data began arriving. If the server sends no length,
-            // TotalBytesToReceive is -1, which divides to 0, so this block runs again on later
-            // events.
-            if (_kb_total == 0)
+            // The first progress event fixes the total size and the moment data began arriving.
+            // If the server sends no length, TotalBytesToReceive is -1, which divides to 0.
+            if (_duration_start == TimeSpan.Zero)
             {
                 _kb_total = e.TotalBytesToReceive / 1024;
                 _duration_start = _sw.Elapsed;

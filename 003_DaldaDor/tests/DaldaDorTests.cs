@@ -188,6 +188,9 @@ public class StatArrayListTests
         Assert.Equal(3, zeros.fa[0]);
         Assert.Equal(3, zeros.ZeroValues);
 
+        Assert.Equal(2, new StatArrayList(List(5, 5), 4).fa[0]);
+        Assert.Equal(2, new StatArrayList(List(5, 5), 4, false).fa[0]);
+
         var empty = new StatArrayList(new ArrayList(), 4).GetStats();
         Assert.Equal(0, empty.nCount);
         Assert.Equal(0, empty.MedianValue);
@@ -203,6 +206,11 @@ public class StatArrayListTests
         Assert.Equal(16, s.ModalValue);
         Assert.Equal(16, s.PonderatedAverage);
         Assert.Equal(10, s.nCount);
+
+        // An odd count: the 5th of 9 values lies in the second interval (frequencies 4, 5).
+        var odd = new StatArrayList(List(0, 0, 0, 0, 200, 200, 200, 200, 200), 2).GetStats();
+        Assert.Equal(1, odd.nMedian);
+        Assert.Equal(120, odd.MedianValue);
     }
 }
 
@@ -256,6 +264,12 @@ public class CoolChartTests
             chart.DrawToBitmap(new Bitmap(400, 200), new Rectangle(0, 0, 400, 200));
             Assert.True(StatsOn(chart));
             Assert.NotNull(chart.screenshotStats());
+
+            // Minimised, then shown at another size: the bars are drawn again for the new layout.
+            chart.Size = Size.Empty;
+            chart.Size = new Size(300, 150);
+            chart.DrawToBitmap(new Bitmap(300, 150), new Rectangle(0, 0, 300, 150));
+            Assert.Equal(new Size(300, 150), chart.screenshotStats().Size);
         });
     }
 
@@ -293,12 +307,25 @@ public class GaugeTests
     {
         UiThread.Run(() =>
         {
-            var gauge = new Gauge();
-            gauge.Size = new Size(200, 200);
-            gauge.isSpring = true;
-            gauge.Value = 30;
-            Assert.True(gauge.isBusy);
-            LocalServer.PumpUntil(() => !gauge.isBusy);
+            using (var form = new Form())
+            {
+                var gauge = new Gauge();
+                gauge.Size = new Size(200, 200);
+                form.Controls.Add(gauge);
+                form.Show();
+                int uiThread = Thread.CurrentThread.ManagedThreadId, otherThreads = 0;
+                gauge.Invalidated += delegate { if (Thread.CurrentThread.ManagedThreadId != uiThread) otherThreads++; };
+                gauge.isSpring = true;
+                gauge.Value = 30;
+                Assert.True(gauge.isBusy);
+                LocalServer.PumpUntil(() => !gauge.isBusy);
+                Assert.Equal(0, otherThreads);
+
+                // A minimised form leaves its gauge with no client area.
+                gauge.Size = Size.Empty;
+                gauge.Value = 10;
+                LocalServer.PumpUntil(() => !gauge.isBusy);
+            }
         });
     }
 }
