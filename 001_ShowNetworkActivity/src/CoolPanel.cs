@@ -54,19 +54,26 @@ namespace ShowNetworkActivity
         {
             // The outer shape spans the full height, so the header shows the top part of the
             // _color1 to _color2 gradient.
-            DrawRoundRect(g,new Pen(_color_border), new LinearGradientBrush(new Point(0,0),new Point(0,this.Height),_color1,_color2),0,0,this.Width-1,this.Height-1,_radius);
+            using (Pen border = new Pen(_color_border))
+            using (Brush outer = new LinearGradientBrush(new Point(0,0),new Point(0,this.Height),_color1,_color2))
+                DrawRoundRect(g,border, outer,0,0,this.Width-1,this.Height-1,_radius);
             // The content area is inset by _bwidth on the left, right and bottom and starts at
             // _header_H. Its radius is one smaller so its corners sit inside the outer ones.
             // Example: Width 200 and _bwidth 4 give an inner width of 191 from x 4 to 195, leaving
             // 4 px before the outer right edge at 199.
-            DrawRoundRect(g,new Pen(_color_border), new LinearGradientBrush(new Point(0,_header_H),new Point(0,this.Height),_color_bg,_color_bg2),_bwidth,_header_H,this.Width-1-2*_bwidth,this.Height-1-_header_H-_bwidth,_radius-1);
+            using (Pen border = new Pen(_color_border))
+            using (Brush inner = new LinearGradientBrush(new Point(0,_header_H),new Point(0,this.Height),_color_bg,_color_bg2))
+                DrawRoundRect(g,border, inner,_bwidth,_header_H,this.Width-1-2*_bwidth,this.Height-1-_header_H-_bwidth,_radius-1);
             // An empty caption is not drawn at all.
             if(_text!="")
             {
                 // The shadow is drawn first, offset one pixel right and down, so the foreground
                 // text on the next line covers all of it except that offset.
-                g.DrawString(_text, this.Font, new SolidBrush(_color_fnt_shadow), new RectangleF(5, 1, this.Width-1-8, _header_H),fdraw);
-                g.DrawString(_text, this.Font, new SolidBrush(this.ForeColor), new RectangleF(4, 0, this.Width-1-8, _header_H),fdraw);
+                using (Brush shadow = new SolidBrush(_color_fnt_shadow), fore = new SolidBrush(this.ForeColor))
+                {
+                    g.DrawString(_text, this.Font, shadow, new RectangleF(5, 1, this.Width-1-8, _header_H),fdraw);
+                    g.DrawString(_text, this.Font, fore, new RectangleF(4, 0, this.Width-1-8, _header_H),fdraw);
+                }
             }
         }
         /// <summary>

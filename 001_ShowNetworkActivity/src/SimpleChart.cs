@@ -321,8 +321,11 @@ namespace ShowNetworkActivity
             h = (NR_LEVELS - 1) * dy;
 
             // Bitmap throws ArgumentException for a zero size. With NR_VALUES = 30, a width of 15
-            // or less rounds dx, and then w, to 0.
-            tempBMP = new Bitmap(w, h);
+            // or less rounds dx, and then w, to 0, so the bitmap is at least 1 x 1. The previous
+            // bitmap and its Graphics are released.
+            g.Dispose();
+            tempBMP.Dispose();
+            tempBMP = new Bitmap(Math.Max(1, w), Math.Max(1, h));
             g = Graphics.FromImage(tempBMP);
                         
             Invalidate();
@@ -553,8 +556,8 @@ namespace ShowNetworkActivity
         public int SetNumberValues
         {
             get { return NR_VALUES; }
-            // Changing the window size discards all samples.
-            set { NR_VALUES = value; ResetValues(); Invalidate(); }
+            // Changing the window size discards all samples, and the column step is laid out again.
+            set { NR_VALUES = value; ResetValues(); OnResize(EventArgs.Empty); }
         }
         public int SetSizeHalfBubble
         {

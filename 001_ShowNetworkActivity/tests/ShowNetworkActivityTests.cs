@@ -43,6 +43,21 @@ public class ActivityWindowTests
             Assert.True(window.chart.MaxValue >= size * 8 / 1024, "MaxValue " + window.chart.MaxValue);
         }
     }
+
+    [Fact]
+    public void ANarrowOrMinimisedWindowKeepsCharting()
+    {
+        using (var window = new ActivityWindow())
+        {
+            window.timer.Stop();
+            foreach (var size in new[] { new Size(20, 60), Size.Empty })
+            {
+                window.ClientSize = size;
+                window.TakeSample();
+                window.chart.DrawToBitmap(new Bitmap(10, 10), new Rectangle(0, 0, 10, 10));
+            }
+        }
+    }
 }
 
 public class SimpleChartTests
