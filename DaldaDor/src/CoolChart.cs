@@ -317,8 +317,8 @@ namespace DaldaDor
                 // Uses the same point formula as OnPaint, with dx, dy, xspace and yspace from the
                 // last paint. A hit is a box one column wide and one level tall around the point.
                 // Before the first paint dx and dy are 0, so nothing matches.
-                int ybv = (int)Math.Round(yspace + hg - (double)_values[i] / (double)_maxValue * hg);
-                if ((xbv > e.X - dx / (double)2) & (xbv < e.X + dx / (double)2) & (ybv > e.Y - dy / (double)2) & (ybv < e.Y + dy / (double)2))
+                int ybv = (int)Math.Round(yspace + hg - (double)_values[i] / _maxValue * hg);
+                if ((xbv > e.X - dx / 2.0) & (xbv < e.X + dx / 2.0) & (ybv > e.Y - dy / 2.0) & (ybv < e.Y + dy / 2.0))
                 {
                     _selected = i;
                     break;
@@ -332,8 +332,8 @@ namespace DaldaDor
             for (int i = 0; i <= NR_VALUES - 1; i++)
             {
                 int xbv = i * dx + xspace;
-                int ybv = (int)Math.Round(yspace + hg - (double)_values[i] / (double)_maxValue * hg);
-                if ((xbv > e.X - dx / (double)2) & (xbv < e.X + dx / (double)2) & (ybv > e.Y - dy / (double)2) & (ybv < e.Y + dy / (double)2))
+                int ybv = (int)Math.Round(yspace + hg - (double)_values[i] / _maxValue * hg);
+                if ((xbv > e.X - dx / 2.0) & (xbv < e.X + dx / 2.0) & (ybv > e.Y - dy / 2.0) & (ybv < e.Y + dy / 2.0))
                 {
                     this.Cursor=Cursors.Hand;
                     return;
@@ -378,14 +378,14 @@ namespace DaldaDor
             // The steps are rounded to whole pixels and the grid size is rebuilt from them. At
             // 400x200: wg = 399-70-10-8 = 311, dx = round(311/29) = 11, so wg becomes 319. hg =
             // 199-20-25 = 154, dy = 22, and hg stays 154.
-            dx = (int)Math.Round((double)wg / (double)(NR_VALUES - 1));
-            dy = (int)Math.Round((double)hg / (double)(NR_LEVELS - 1));
+            dx = (int)Math.Round((double)wg / (NR_VALUES - 1));
+            dy = (int)Math.Round((double)hg / (NR_LEVELS - 1));
             wg = (NR_VALUES - 1) * dx;
             hg = (NR_LEVELS - 1) * dy;
             // Leftover space is rebalanced: the vertical margins are centred again (yspace = 10
             // above), and xspace takes the horizontal rest (399-319-10-8 = 62) so the grid stays
             // against the bar.
-            yspace = (int)Math.Round((double)(h - hg - yInfo) / 2.0);
+            yspace = (int)Math.Round((h - hg - yInfo) / 2.0);
             xspace = w - wg - yspace - xBar;
             for (int i = 0; i <= NR_VALUES - 1; i++)
             {
@@ -404,7 +404,7 @@ namespace DaldaDor
                 string s = ((int)Math.Round(i / (double)(NR_LEVELS - 1) * _maxValue)).ToString()+" kbps";
                 SizeF ss=g.MeasureString(s, fntTahoma8);
                 // Right edge 1 px left of the grid, centred vertically on its line.
-                g.DrawString(s,fntTahoma8, _GridTextBrush, (float)(xspace - ss.Width - 1), (float)(hg + yspace - i * dy - ss.Height/2f));
+                g.DrawString(s,fntTahoma8, _GridTextBrush, xspace - ss.Width - 1, hg + yspace - i * dy - ss.Height/2f);
              }
             if (_show_avg)
             {
@@ -471,7 +471,6 @@ namespace DaldaDor
                 g.DrawLine(Pens.Lime, wg + yspace / 2, hg - i, wg + yspace / 2 + xBar, hg - i);
             string sff=valf.ToString()+ "\r\nkbps";
             if (valf<0) sff = "";
-            SizeF sff1 = g.MeasureString("999999", fntTahoma9);
             g.DrawString(sff, fntTahoma9, Brushes.LimeGreen, wg + xBar + yspace - 1, hg + yspace + 4, fmt);
             g.ResetTransform();
             if (_drawStats)
@@ -541,8 +540,8 @@ namespace DaldaDor
                             if (xx < 0) xx = xf+1;
                             // A black copy 1 px down and right acts as a shadow behind the white
                             // text.
-                            g.DrawString(s0, fntTahoma9,Brushes.Black,xx+1, y + 1 + (float)((dy - f0.Height) / 2.0f));
-                            g.DrawString(s0, fntTahoma9, Brushes.White, xx, y + (float)((dy - f0.Height) / 2.0f));
+                            g.DrawString(s0, fntTahoma9,Brushes.Black,xx+1, y + 1 + (dy - f0.Height) / 2.0f);
+                            g.DrawString(s0, fntTahoma9, Brushes.White, xx, y + (dy - f0.Height) / 2.0f);
                         }
                         g.ResetTransform();
                         drawStatsBMP = (Bitmap)tempBMP.Clone();

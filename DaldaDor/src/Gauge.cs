@@ -45,7 +45,7 @@ namespace DaldaDor
 
             // Full scale spans 240 degrees, so with _maxValue 100 each unit turns the needle 2.4
             // degrees.
-            _step = (float)(240f / _maxValue);
+            _step = 240f / _maxValue;
 
             //Graphics
             _img_bg = Properties.Resources.cadran;

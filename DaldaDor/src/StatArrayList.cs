@@ -70,14 +70,14 @@ namespace DaldaDor
 
 			for(int i=0;i<=al.Count-1;i++)
 			{
-				if (((int)al[i])<_min)
+				if ((int)al[i]<_min)
 					_min=(int)al[i];
-				if (((int)al[i])>_max)
+				if ((int)al[i]>_max)
 					_max=(int)al[i];
 				
-				_sum += ((int)(al[i]));
+				_sum += (int)al[i];
 				
-				if (((int)(al[i]))==0)
+				if ((int)al[i]==0)
 					_zeroValues++;
 			}
 			
@@ -95,7 +95,7 @@ namespace DaldaDor
 			if (_max==0)
 				_max=1;
 			
-			interval= (int) System.Math.Ceiling( ((double)(_max - _min) )/ ((double)_nr) );
+			interval= (int) System.Math.Ceiling( (double)(_max - _min) / _nr );
 			// Values that are all equal leave no range to divide; they all fall in the first
 			// interval, one unit wide.
 			if (interval==0)
@@ -103,7 +103,7 @@ namespace DaldaDor
 
 			for(int i=0;i<=al.Count-1;i++)
 			{
-				int index = (int)System.Math.Floor( (((int)al[i]) - _min) / (double)interval);
+				int index = (int)System.Math.Floor( ((int)al[i] - _min) / (double)interval);
 				// Clamping is also needed when the range is an exact multiple. For example, min 0,
 				// max 100 and nr 4 give interval 25, and 100 maps to index 4.
 				if (index >_nr-1)  // if (index>nr) index = nr;
@@ -116,7 +116,7 @@ namespace DaldaDor
 			}
 
 			for(int i=0;i<=_nr-1;i++)
-				_fr[i]=_fa[i]/((double)(al.Count));
+				_fr[i]=_fa[i]/(double)al.Count;
 			
 		}
 
@@ -140,14 +140,14 @@ namespace DaldaDor
 
 			for(int i=0;i<=al.Count-1;i++)
 			{
-				if (((int)al[i])<_min)
+				if ((int)al[i]<_min)
 					_min=(int)al[i];
-				if (((int)al[i])>_max)
+				if ((int)al[i]>_max)
 					_max=(int)al[i];
 				
-				_sum += ((int)(al[i]));
+				_sum += (int)al[i];
 				
-				if (((int)(al[i]))==0)
+				if ((int)al[i]==0)
 					_zeroValues++;
 			}
 			if (al.Count>0)
@@ -168,7 +168,7 @@ namespace DaldaDor
 			if (_max==0)
 				_max=1;
 			
-			interval= (int) System.Math.Ceiling( ((double)(_max - _min) )/ ((double)_nr) );
+			interval= (int) System.Math.Ceiling( (double)(_max - _min) / _nr );
 			// Values that are all equal leave no range to divide; they all fall in the first
 			// interval, one unit wide.
 			if (interval==0)
@@ -176,7 +176,7 @@ namespace DaldaDor
 
 			for(int i=0;i<=al.Count-1;i++)
 			{
-				int index = (int)System.Math.Floor( (((int)al[i]) - _min) / (double)interval);
+				int index = (int)System.Math.Floor( ((int)al[i] - _min) / (double)interval);
 				if (index >_nr-1)  // if (index>nr) index = nr;
 											// because sum(max_i , max_i+1 - max_i) = max_dif, 
 											//maybe the max_dif is not a multiple of interval
@@ -187,7 +187,7 @@ namespace DaldaDor
 			}
 
 			for(int i=0;i<=_nr-1;i++)
-				_fr[i]=_fa[i]/((double)(al.Count));
+				_fr[i]=_fa[i]/(double)al.Count;
 			
 		}
 		public double[] fr
@@ -246,7 +246,7 @@ namespace DaldaDor
 				{
 					median_index=(Count+1)/2;
 					median_interval=j;
-					mediana	= (_min + interval * j + interval * ((int)median_index-sumaF)/(_fa[j]));
+					mediana	= _min + interval * j + interval * (median_index-sumaF)/_fa[j];
 				}
 				
 				sumaF=sumaF+_fa[j];
@@ -254,7 +254,7 @@ namespace DaldaDor
 
 				// Interval centre. _centrul is filled here and read by the dispersion loop, so
 				// this loop must run first.
-				double x=(double)_min + ((double)interval)*(double)(j+0.5);
+				double x=_min + interval*(j+0.5);
 
 				avg_pond+= x * _fr[j];
 				xy+=x;
@@ -287,11 +287,11 @@ namespace DaldaDor
 
 			// Places the mode inside the modal interval in proportion to its excess over each
 			// neighbour.
-			moda_loc = _min + (double)interval * max_index + (double)s_moda/(double)(s_moda + d_moda) * (double)interval;
+			moda_loc = _min + (double)interval * max_index + s_moda/(s_moda + d_moda) * interval;
 
 			// Plain mean of the interval centres, ignoring frequencies. PonderatedAverage is the
 			// frequency-weighted one.
-			avg=xy/(double)_nr;
+			avg=xy/_nr;
 
 			// Variance of the grouped data around the weighted mean. CV is expressed in percent.
 			for(j=0;j<=_nr-1;j++)
@@ -308,7 +308,7 @@ namespace DaldaDor
 			s.ArithmeticAverage=(long)avg;
 			s.PonderatedAverage=(long)avg_pond;
 			s.MedianValue=(long)mediana;
-			s.MedianLocation=(int)median_index;
+			s.MedianLocation=median_index;
 			s.ModalValue=(long)moda_loc;
 			s.nMedian=median_interval;
 			s.nModal=max_index;

@@ -270,7 +270,7 @@ namespace ShowNetworkActivity
             this.Invalidate();
         }
 
-        private void CoolChart_MouseClick(object sender, System.Windows.Forms.MouseEventArgs e)
+        private void SimpleChart_MouseClick(object sender, System.Windows.Forms.MouseEventArgs e)
         {
             _selected = -1;
             for (int i = 0; i <= NR_VALUES - 1; i++)
@@ -291,7 +291,7 @@ namespace ShowNetworkActivity
             Invalidate();
         }
 
-        private void CoolChart_MouseMove(object sender, System.Windows.Forms.MouseEventArgs e)
+        private void SimpleChart_MouseMove(object sender, System.Windows.Forms.MouseEventArgs e)
         {
             for (int i = 0; i <= NR_VALUES - 1; i++)
             {
@@ -465,7 +465,6 @@ namespace ShowNetworkActivity
             
             // Blank label when the newest slot is empty.
             if (val < 0) so = "";
-            SizeF s = g.MeasureString("999999", fntTahoma9);
             g.DrawString(so, fntTahoma9, Brushes.LimeGreen, wg + xBar+yspace-1, hg + yspace + 4,fmt);
 
             g.ResetTransform();
