@@ -102,9 +102,9 @@ Partial Public Class DaldaDor
     Private Function S_Optimize_Orig(ByVal OptimizationMode As Integer) As GlobalSettings 'returns the best settings for the detected type of connection
         Dim targetPktValue, TcpWindowSize, NonBestEffortLimit As Double
         Dim MTU As Double
-        Dim TTL, VJ, PMTUdiscovery, Timestamps, FastRetransmit, Tcp1323, DefaultLimit, KeepAliveTime, ArpCache, MaxSYNattack As Double
-        Dim MulticastConditions, MulticastNonConditions, AutoTuneLevel, SackConditions, Gat, HeuristicsWindowScaling, UserPortSpeed, RwinMaxSize, MaxConnSSDP As Double
-        Dim RTOinitial, MinRto, Cipher, MultiPath, BlackholeDetection As Double
+        Dim TTL, EnablePMTUBHDetect, PMTUdiscovery, SackOpts, FastRetransmit, Tcp1323, KeepAliveTime, SessionKeepAlive, MaxConnectionsPerServer, MaxConnectionsPer1_0Server As Double
+        Dim DisableUserTOSSetting, DefaultTOSValue, LANBrowsing, SizReqBuf, LocalPriority, HostsPriority, DnsPriority, NetbtPriority, BcastNameQueryCount As Double
+        Dim CacheTimeout, BcastQueryTimeout, MaxNegativeCacheTtl, NegativeSOACacheTime, NetFailureCacheTime As Double
         ' Declared as Object, so the NetworkAdapters access below is late bound and resolved at
         ' run time. The Return converts it back to GlobalSettings.
         Dim s As Object
@@ -128,36 +128,36 @@ Partial Public Class DaldaDor
                         ' Tcp1323 is 0 in all dial-up modes.
                         TcpWindowSize = 31 * targetPktValue
 
-                        ' Apart from MTU, the packet size, the window, TTL, Timestamps,
+                        ' Apart from MTU, the packet size, the window, TTL, SackOpts,
                         ' FastRetransmit and Tcp1323, every branch assigns the same constants. A
                         ' change to one of them has to be repeated in all eighteen branches.
                         TTL = 64
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 0
+                        SackOpts = 0
                         FastRetransmit = 1
                         Tcp1323 = 0
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         ' NonBestEffortLimit is 0 in every branch, and that same 0 is copied into
                         ' each adapter entry below.
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                     Case 1 'Moderate bandwidth usage
                         targetPktValue = MTU - 40
@@ -165,30 +165,30 @@ Partial Public Class DaldaDor
                         TcpWindowSize = 8 * targetPktValue
 
                         TTL = 64
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 0
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                     Case 2 'Web and internet apps
                         targetPktValue = MTU - 40
@@ -196,30 +196,30 @@ Partial Public Class DaldaDor
                         TcpWindowSize = 16 * targetPktValue
 
                         TTL = 64
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 0
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                     Case 3 'General file sharing
                         targetPktValue = MTU - 40
@@ -227,30 +227,30 @@ Partial Public Class DaldaDor
                         TcpWindowSize = 32 * targetPktValue
 
                         TTL = 64
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 0
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                     Case 4 'High bandwidth applications
                         targetPktValue = MTU - 40
@@ -258,30 +258,30 @@ Partial Public Class DaldaDor
                         TcpWindowSize = 64 * targetPktValue
 
                         TTL = 64
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 0
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                     Case 5 'Broadband connection (cable, DSL, fiber-optic...)
                         targetPktValue = MTU - 40
@@ -289,30 +289,30 @@ Partial Public Class DaldaDor
                         TcpWindowSize = 88 * targetPktValue
 
                         TTL = 64
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 0
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                 End Select
             Case 1 'Broadband or ethernet connection
@@ -333,30 +333,30 @@ Partial Public Class DaldaDor
                         TcpWindowSize = 172 * targetPktValue
 
                         TTL = 64
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 1
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                     Case 1 'Moderate bandwidth usage
                         ' This overrides the 1492 or 1500 chosen above, so PPPoE no longer affects
@@ -375,30 +375,30 @@ Partial Public Class DaldaDor
                         End If
 
                         TTL = 64
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 1
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                     Case 2 'Web and internet apps
                         ' Same override as the moderate case, but with 1400, giving a packet size
@@ -415,64 +415,64 @@ Partial Public Class DaldaDor
                         End If
 
                         TTL = 64
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 1
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                     Case 3 'General file sharing
                         targetPktValue = MTU - 40
 
                         ' 44 * 1460 = 64240, or 44 * 1452 = 63888 with PPPoE. Both stay under
-                        ' 65535, and this is the one broadband mode with Tcp1323 and Timestamps
+                        ' 65535, and this is the one broadband mode with Tcp1323 and SackOpts
                         ' set to 0.
                         TcpWindowSize = 44 * targetPktValue
 
                         TTL = 64
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 0
+                        SackOpts = 0
                         FastRetransmit = 2
                         Tcp1323 = 0
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                     Case 4 'High bandwidth applications
                         targetPktValue = MTU - 40
@@ -480,30 +480,30 @@ Partial Public Class DaldaDor
                         TcpWindowSize = 88 * targetPktValue
 
                         TTL = 64
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 1
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                     Case 5 'Broadband connection (cable, DSL, fiber-optic...)
                         targetPktValue = MTU - 40
@@ -511,30 +511,30 @@ Partial Public Class DaldaDor
                         TcpWindowSize = 176 * targetPktValue
 
                         TTL = 64
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 1
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                 End Select
             Case 2 'High speed connection
@@ -553,30 +553,30 @@ Partial Public Class DaldaDor
                         ' High speed is the only connection type that sets TTL to 128; the other
                         ' two use 64.
                         TTL = 128
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 1
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                     Case 1 'Moderate bandwidth usage
                         MTU = 1480
@@ -591,30 +591,30 @@ Partial Public Class DaldaDor
                         End If
 
                         TTL = 128
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 1
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                     Case 2 'Web and internet apps
                         MTU = 1400
@@ -628,30 +628,30 @@ Partial Public Class DaldaDor
                         End If
 
                         TTL = 128
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 1
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                     Case 3 'General file sharing
                         targetPktValue = MTU - 40
@@ -662,30 +662,30 @@ Partial Public Class DaldaDor
                         TcpWindowSize = 352 * targetPktValue
 
                         TTL = 128
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 1
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                     Case 4 'High bandwidth applications
                         targetPktValue = MTU - 40
@@ -693,30 +693,30 @@ Partial Public Class DaldaDor
                         TcpWindowSize = 704 * targetPktValue
 
                         TTL = 128
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 1
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                     Case 5 'Broadband connection (DSL, fiber-optic...)
                         targetPktValue = MTU - 40
@@ -724,30 +724,30 @@ Partial Public Class DaldaDor
                         TcpWindowSize = 1408 * targetPktValue
 
                         TTL = 128
-                        VJ = 0
+                        EnablePMTUBHDetect = 0
                         PMTUdiscovery = 1
-                        Timestamps = 1
+                        SackOpts = 1
                         FastRetransmit = 2
                         Tcp1323 = 1
-                        DefaultLimit = 600000
                         KeepAliveTime = 600000
-                        ArpCache = 10
-                        MaxSYNattack = 10
-                        MulticastNonConditions = -1
-                        MulticastConditions = -1
+                        SessionKeepAlive = 600000
+                        MaxConnectionsPerServer = 10
+                        MaxConnectionsPer1_0Server = 10
+                        DefaultTOSValue = -1
+                        DisableUserTOSSetting = -1
                         NonBestEffortLimit = 0
-                        AutoTuneLevel = -2
-                        SackConditions = 16384
-                        Gat = 5
-                        HeuristicsWindowScaling = 6
-                        UserPortSpeed = 7
-                        RwinMaxSize = 8
-                        MaxConnSSDP = 3
-                        RTOinitial = 600000
-                        MinRto = 750
-                        Cipher = 0
-                        MultiPath = 0
-                        BlackholeDetection = 0
+                        LANBrowsing = -2
+                        SizReqBuf = 16384
+                        LocalPriority = 5
+                        HostsPriority = 6
+                        DnsPriority = 7
+                        NetbtPriority = 8
+                        BcastNameQueryCount = 3
+                        CacheTimeout = 600000
+                        BcastQueryTimeout = 750
+                        MaxNegativeCacheTtl = 0
+                        NegativeSOACacheTime = 0
+                        NetFailureCacheTime = 0
 
                 End Select
 
@@ -758,7 +758,7 @@ Partial Public Class DaldaDor
         ' SelectedIndex is outside 0 to 2, no branch runs and every value here, MTU included, is
         ' 0. If only OptimizationMode is outside 0 to 5, MTU is set but the packet size, window
         ' and all other values stay 0.
-        s = New GlobalSettings(TcpWindowSize, TcpWindowSize, PMTUdiscovery, VJ, Timestamps, targetPktValue, DefaultLimit, TTL, FastRetransmit, Tcp1323, MulticastConditions, MulticastNonConditions, ArpCache, MaxSYNattack, MTU, Cipher, -1.0, BlackholeDetection, MultiPath, NonBestEffortLimit, Gat, HeuristicsWindowScaling, UserPortSpeed, RwinMaxSize, SackConditions, MTU, KeepAliveTime, MaxConnSSDP, MinRto, RTOinitial, AutoTuneLevel)
+        s = New GlobalSettings(TcpWindowSize, TcpWindowSize, PMTUdiscovery, EnablePMTUBHDetect, SackOpts, targetPktValue, KeepAliveTime, TTL, FastRetransmit, Tcp1323, DisableUserTOSSetting, DefaultTOSValue, MaxConnectionsPerServer, MaxConnectionsPer1_0Server, MTU, MaxNegativeCacheTtl, -1.0, NetFailureCacheTime, NegativeSOACacheTime, NonBestEffortLimit, LocalPriority, HostsPriority, DnsPriority, NetbtPriority, SizReqBuf, MTU, SessionKeepAlive, BcastNameQueryCount, BcastQueryTimeout, CacheTimeout, LANBrowsing)
 
         'Network adapter specific settings
         If s.NetworkAdapters IsNot Nothing Then

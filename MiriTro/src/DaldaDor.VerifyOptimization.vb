@@ -25,31 +25,31 @@ Partial Public Class DaldaDor
         Dim TcpWindowSize As Double
         Dim MTU As Double
         Dim MSS As Double
-        Dim MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess As Double
-        Dim MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 As Double
-        Dim DefaultGlobalMaxNumConcurrency As Double
-        Dim GlobalMaxConcurrencyEnabled As Double
-        Dim DefaultGlobalConnectionsPerServer As Double
-        Dim MaxNumConnectionsPerServer2K As Double
-        Dim HwmStepSizeKB As Double
-        Dim HwmStepSizeKBAdapter As Double
+        Dim DefaultTTL As Double
+        Dim EnablePMTUBHDetect As Double
+        Dim EnablePMTUDiscovery As Double
+        Dim SackOpts As Double
+        Dim TcpMaxDupAcks As Double
+        Dim Tcp1323Opts As Double
+        Dim KeepAliveTime As Double
+        Dim SessionKeepAlive As Double
         Dim MaxConnectionsPerServer As Double
-        Dim MaxNumOutgoingTcpProcesses As Double
-        Dim MaxNumOutgoingConnections As Double
-        Dim NetworkThrottlingIndex As Double
+        Dim MaxConnectionsPer1_0Server As Double
+        Dim DefaultTOSValue As Double
+        Dim DisableUserTOSSetting As Double
         Dim NonBestEffortLimitAdapter As Double
-        Dim PriorityOffset As Double
-        Dim ResponseTime As Double
-        Dim ResponseTimeAdapter As Double
-        Dim ResponseTimeAdapter2 As Double
-        Dim PTR01 As Double
-        Dim PTR02 As Double
-        Dim PTR03 As Double
-        Dim StartRegistry_PingDelay As Double
-        Dim PTR04 As Double
-        Dim QoSThrottleOutGoingBandwidth As Double
-        Dim QoSOutGoingBandwidth As Double
-        Dim TCPMaxDupAcks As Double
+        Dim LANBrowsing As Double
+        Dim SizReqBuf As Double
+        Dim LocalPriority As Double
+        Dim HostsPriority As Double
+        Dim DnsPriority As Double
+        Dim NetbtPriority As Double
+        Dim BcastNameQueryCount As Double
+        Dim BcastQueryTimeout As Double
+        Dim CacheTimeout As Double
+        Dim MaxNegativeCacheTtl As Double
+        Dim NegativeSOACacheTime As Double
+        Dim NetFailureCacheTime As Double
 
         ' Dial-up uses a fixed MTU of 576 in every mode, and PPPoE is ignored here.
         If ConnectionType = 0 Then 'Dial-Up
@@ -67,182 +67,181 @@ Partial Public Class DaldaDor
                     ' The window is a whole multiple of MSS, so every segment fits it exactly.
                     ' Here 31 * 536 = 16616 bytes.
                     TcpWindowSize = 31 * MSS
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 64 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    ' Dial-up Minimum is the only dial-up case with GlobalMaxConcurrencyEnabled 0
-                    ' and DefaultGlobalConnectionsPerServer 1. The other dial-up modes use 1 and
-                    ' 2.
-                    GlobalMaxConcurrencyEnabled = 0
-                    DefaultGlobalConnectionsPerServer = 1
-                    MaxNumConnectionsPerServer2K = 0 'Connection Limit set to Default Value
-                    ' HwmStepSizeKB, HwmStepSizeKBAdapter and PTR04 hold the same 600000 in every
+                    DefaultTTL = 64
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    ' Dial-up Minimum is the only dial-up case with SackOpts 0 and TcpMaxDupAcks 1.
+                    ' The other dial-up modes use 1 and 2.
+                    SackOpts = 0
+                    TcpMaxDupAcks = 1
+                    Tcp1323Opts = 0
+                    ' KeepAliveTime, SessionKeepAlive and CacheTimeout hold the same 600000 in every
                     ' case.
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
                 Case 1 'Default
                     MSS = MTU - 40
                     ' 8 * 536 = 4288 bytes.
                     TcpWindowSize = 8 * MSS
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 64 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 0 'Connection Limit set to Default Value
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 64
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 0
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
                 Case 2 'Extended
                     MSS = MTU - 40
                     ' 16 * 536 = 8576 bytes.
                     TcpWindowSize = 16 * MSS
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 64 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 0 'Connection Limit set to Default Value
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 64
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 0
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
                 Case 3 'Optimal
                     MSS = MTU - 40
                     ' 32 * 536 = 17152 bytes.
                     TcpWindowSize = 32 * MSS
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 64 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 0 'Connection Limit set to Default Value
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 64
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 0
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
                 Case 4 'Maximum
                     MSS = MTU - 40
                     ' 64 * 536 = 34304 bytes.
                     TcpWindowSize = 64 * MSS
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 64 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 0 'Connection Limit set to Default Value
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 64
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 0
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
                 Case 5 'Experimental
                     MSS = MTU - 40
                     ' 88 * 536 = 47168 bytes. Every dial-up window stays below 65535, so none
                     ' needs TCP window scaling.
                     TcpWindowSize = 88 * MSS
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 64 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 0 'Connection Limit set to Default Value
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 64
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 0
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
             End Select
         ElseIf ConnectionType = 1 Then 'Broadband
             ' PPPoE puts an 8-byte PPPoE and PPP header inside the 1500-byte Ethernet payload,
@@ -260,31 +259,31 @@ Partial Public Class DaldaDor
                     ' 172 * 1460 = 251120 bytes, or 172 * 1452 = 249744 with PPPoE. Anything above
                     ' 65535 needs TCP window scaling to take effect.
                     TcpWindowSize = 172 * MSS
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 64 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 1
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 64
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 1
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
                 Case 1 'Default
                     ' This overrides the PPPoE-based MTU with 1480 for both PPPoE and non-PPPoE.
                     ' Since the adapter loop writes the local MTU, 1480 is also what every adapter
@@ -298,31 +297,31 @@ Partial Public Class DaldaDor
                     Else
                         TcpWindowSize = 172 * MSS
                     End If
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 64 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 1
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 64
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 1
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
                 Case 2 'Extended
                     ' Extended fixes MTU at 1400 whatever the PPPoE setting, which gives MSS 1360.
                     MTU = 1400
@@ -333,31 +332,31 @@ Partial Public Class DaldaDor
                     Else
                         TcpWindowSize = 172 * MSS
                     End If
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 64 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 1
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 64
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 1
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
                 Case 3 'Optimal
                     ' MTU here is still the 1492 or 1500 set before the Select. The 1480 and 1400
                     ' overrides apply only to cases 1 and 2.
@@ -366,92 +365,91 @@ Partial Public Class DaldaDor
                     ' broadband or high-speed window that fits the 16-bit TCP window field without
                     ' scaling.
                     TcpWindowSize = 44 * MSS
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 64 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    ' Broadband Optimal is the only broadband case with
-                    ' GlobalMaxConcurrencyEnabled 0 and MaxNumConnectionsPerServer2K 0. The other
-                    ' broadband modes set both to 1.
-                    GlobalMaxConcurrencyEnabled = 0
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 0 'Connection Limit set to Default Value
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 64
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    ' Broadband Optimal is the only broadband case with SackOpts 0 and Tcp1323Opts
+                    ' 0. The other broadband modes set both to 1.
+                    SackOpts = 0
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 0
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
                 Case 4 'Maximum
                     MSS = MTU - 40
                     ' 88 * 1460 = 128480 bytes, or 88 * 1452 = 127776 with PPPoE.
                     TcpWindowSize = 88 * MSS
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 64 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 1
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 64
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 1
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
                 Case 5 'Experimental
                     MSS = MTU - 40
                     ' 176 * 1460 = 256960 bytes, or 176 * 1452 = 255552 with PPPoE.
                     TcpWindowSize = 176 * MSS
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 64 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 1
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 64
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 1
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
             End Select
         ElseIf ConnectionType = 2 Then 'Broadband High Speed
             ' High-speed follows the same MTU rule as broadband: 1492 or 1500 by PPPoE, replaced
@@ -468,31 +466,31 @@ Partial Public Class DaldaDor
                     ' 220 * 1460 = 321200 bytes, or 220 * 1452 = 319440 with PPPoE.
                     TcpWindowSize = 220 * MSS
                     ' All six high-speed modes use 128 here, where dial-up and broadband use 64.
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 128 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 1
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 128
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 1
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
                 Case 1 'Default
                     ' MTU 1480 gives MSS 1440, so PPPoE gets 224 * 1440 = 322560 bytes and
                     ' non-PPPoE gets 220 * 1440 = 316800 bytes.
@@ -503,31 +501,31 @@ Partial Public Class DaldaDor
                     Else
                         TcpWindowSize = 220 * MSS
                     End If
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 128 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 1
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 128
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 1
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
                 Case 2 'Extended
                     ' MTU 1400 gives MSS 1360, so PPPoE gets 224 * 1360 = 304640 bytes and
                     ' non-PPPoE gets 220 * 1360 = 299200 bytes.
@@ -538,130 +536,130 @@ Partial Public Class DaldaDor
                     Else
                         TcpWindowSize = 220 * MSS
                     End If
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 128 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 1
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 128
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 1
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
                 Case 3 'Optimal
                     MSS = MTU - 40
                     ' 352 * 1460 = 513920 bytes, or 352 * 1452 = 511104 with PPPoE. The high-speed
                     ' multiplier doubles from here: 352, 704, 1408.
                     TcpWindowSize = 352 * MSS
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 128 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 1
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 128
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 1
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
                 Case 4 'Maximum
                     MSS = MTU - 40
                     ' 704 * 1460 = 1027840 bytes, or 704 * 1452 = 1022208 with PPPoE.
                     TcpWindowSize = 704 * MSS
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 128 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 1
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 128
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 1
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
                 Case 5 'Experimental
                     MSS = MTU - 40
                     ' 1408 * 1460 = 2055680 bytes, or 1408 * 1452 = 2044416 with PPPoE. This is
                     ' the largest window any input produces.
                     TcpWindowSize = 1408 * MSS
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess = 128 'increase this for lag issues
-                    MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000 = 0
-                    DefaultGlobalMaxNumConcurrency = 1
-                    GlobalMaxConcurrencyEnabled = 1
-                    DefaultGlobalConnectionsPerServer = 2
-                    MaxNumConnectionsPerServer2K = 1
-                    HwmStepSizeKB = 600000
-                    HwmStepSizeKBAdapter = 600000
+                    DefaultTTL = 128
+                    EnablePMTUBHDetect = 0
+                    EnablePMTUDiscovery = 1
+                    SackOpts = 1
+                    TcpMaxDupAcks = 2
+                    Tcp1323Opts = 1
+                    KeepAliveTime = 600000
+                    SessionKeepAlive = 600000
                     MaxConnectionsPerServer = 10
-                    MaxNumOutgoingTcpProcesses = 10
-                    MaxNumOutgoingConnections = -1
-                    NetworkThrottlingIndex = -1 'disable network throttling, it will overwrite PerServiceNetwork Throttling
+                    MaxConnectionsPer1_0Server = 10
+                    DefaultTOSValue = -1
+                    DisableUserTOSSetting = -1
                     NonBestEffortLimitAdapter = 0
-                    PriorityOffset = -2
-                    ResponseTime = 16384
-                    ResponseTimeAdapter = 5 '5, Response time value for ACK, UDA, TCP Protocols
-                    ResponseTimeAdapter2 = 6 '6, Response time value for DHCP, DNS, HTTP, NNTP, POP3, SMTP, SNTP, FTP
-                    PTR01 = 7  '7 is in the object to pointer index for IP protocol
-                    PTR02 = 8  '8 is in the object to pointer index for ICMP
-                    PTR03 = 3  '3 is in the object to pointer index for UDP for response time
-                    PTR04 = 600000 'HighWaterMarkStepSizeKilobyte
-                    StartRegistry_PingDelay = 750
-                    QoSThrottleOutGoingBandwidth = 0
-                    QoSOutGoingBandwidth = 0
-                    TCPMaxDupAcks = 0
+                    LANBrowsing = -2
+                    SizReqBuf = 16384
+                    LocalPriority = 5
+                    HostsPriority = 6
+                    DnsPriority = 7
+                    NetbtPriority = 8
+                    BcastNameQueryCount = 3
+                    CacheTimeout = 600000
+                    BcastQueryTimeout = 750
+                    MaxNegativeCacheTtl = 0
+                    NegativeSOACacheTime = 0
+                    NetFailureCacheTime = 0
             End Select
         End If
 
         ' The arguments are positional and all Doubles, so swapping two of them still compiles and
         ' silently assigns the wrong setting. TcpWindowSize is passed in the first two positions,
         ' and MTU is passed twice. The order must follow the GlobalSettings constructor exactly.
-        Dim GlobalSettings = New GlobalSettings(TcpWindowSize, TcpWindowSize, DefaultGlobalMaxNumConcurrency, MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess2000, GlobalMaxConcurrencyEnabled, MSS, HwmStepSizeKB, MaxNumConcurrentActiveHalfOpenOutgoingTcpProcess, DefaultGlobalConnectionsPerServer, MaxNumConnectionsPerServer2K, NetworkThrottlingIndex, _
-                                              MaxNumOutgoingConnections, MaxConnectionsPerServer, MaxNumOutgoingTcpProcesses, MTU, QoSThrottleOutGoingBandwidth, -1, TCPMaxDupAcks, QoSOutGoingBandwidth, NonBestEffortLimitAdapter, _
-                                              ResponseTimeAdapter, ResponseTimeAdapter2, PTR01, PTR02, ResponseTime, MTU, _
-                                              HwmStepSizeKBAdapter, PTR03, StartRegistry_PingDelay, PTR04, PriorityOffset)
+        Dim GlobalSettings = New GlobalSettings(TcpWindowSize, TcpWindowSize, EnablePMTUDiscovery, EnablePMTUBHDetect, SackOpts, MSS, KeepAliveTime, DefaultTTL, TcpMaxDupAcks, Tcp1323Opts, DisableUserTOSSetting, _
+                                              DefaultTOSValue, MaxConnectionsPerServer, MaxConnectionsPer1_0Server, MTU, MaxNegativeCacheTtl, -1, NetFailureCacheTime, NegativeSOACacheTime, NonBestEffortLimitAdapter, _
+                                              LocalPriority, HostsPriority, DnsPriority, NetbtPriority, SizReqBuf, MTU, _
+                                              SessionKeepAlive, BcastNameQueryCount, BcastQueryTimeout, CacheTimeout, LANBrowsing)
         'update the adapter values
         If GlobalSettings.NetworkAdapters IsNot Nothing Then
             ' When NetworkAdapters is Nothing, no adapter is changed and only the global values
