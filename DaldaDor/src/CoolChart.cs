@@ -72,7 +72,7 @@ namespace DaldaDor
         private StringFormat sF;
         private Pen penLine;
         #endregion
-        #region "Coolbang"
+        #region members
         public CoolChart()
         {
             SetStyle(ControlStyles.AllPaintingInWmPaint, true);
