@@ -7,11 +7,6 @@ Partial Public Class DaldaDor
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' WithEvents fields back the Handles clauses. Assigning a new control to one detaches the
-    ''' handlers from the old control and attaches them to the new one, and setting it to Nothing
-    ''' leaves those handlers unattached.
-    ''' </summary>
     Friend WithEvents TabControl As System.Windows.Forms.TabControl
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
@@ -151,10 +146,6 @@ Partial Public Class DaldaDor
     Friend WithEvents picOptimization As System.Windows.Forms.PictureBox
     Friend WithEvents picInfo As System.Windows.Forms.PictureBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' NumericUpDown.Value is a Decimal, so reading it into an Integer setting needs an explicit
-    ''' conversion.
-    ''' </summary>
     Friend WithEvents numMaxDupAck As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents ckDisableUserTOSSetting As System.Windows.Forms.CheckBox
@@ -207,17 +198,9 @@ Partial Public Class DaldaDor
 End Class
 
 Partial Public Class DaldaDor
-    ''' <summary>
-    ''' Shared, so one reference serves the whole process rather than one per form instance. It
-    ''' stays Nothing until some code assigns a form to it, and every access has to allow for that.
-    ''' </summary>
     Public Shared frmDaldaDor As DaldaDor
     Public is21 As Boolean
     Public UseActivationOnline As Boolean
-    ''' <summary>
-    ''' These four GlobalSettings fields are Public, so other classes can read or replace them
-    ''' directly, and any that has not been assigned yet is Nothing.
-    ''' </summary>
     Public currentSet As GlobalSettings
     Public optimalSet As GlobalSettings
     Public viewSet As GlobalSettings
@@ -233,10 +216,6 @@ Partial Public Class DaldaDor
     Dim RunWizardAtStartUp As Boolean
     Dim LastSelectedAdapter As Integer
     Dim LastSelectedConnectionType As Integer
-    ''' <summary>
-    ''' All three bandwidth fields are Integer because the trailing As applies to the whole list,
-    ''' and each starts at 0 like any unset Integer field.
-    ''' </summary>
     Dim LastSelectedBandwidth1, LastSelectedBandwidth2, LastSelectedBandwidth3 As Integer
     Dim RunningPPPoE As Boolean
     Dim BandwidthKnown As Boolean
@@ -247,28 +226,15 @@ Partial Public Class DaldaDor
     Dim LastSetT, LastSetI As Long
     Dim daysLeft As Integer
     Dim activ_counter As Integer
-    ''' <summary>
-    ''' Each name takes the type of the nearest As clause after it, so kSpeed is a Double and v is
-    ''' an Integer.
-    ''' </summary>
     Dim kSpeed As Double, v As Integer
     Dim kb As Integer, kb2 As Integer
     Dim flagdemo As Boolean
 
 
-    ''' <summary>
-    ''' Both array spellings, As String() and () As String, declare a one-dimensional String array
-    ''' reference, and none of these lists holds anything until it is assigned.
-    ''' </summary>
     Public Bandwidths_DialUp As String()
     Public Bandwidths_LANCable() As String
     Public Bandwidths_HighSpeed As String()
     Private Const PANEL_HEIGHT As Integer = 440
-    ''' <summary>
-    ''' In a VB.NET declaration list an As clause covers every name before it, so comanda and msg
-    ''' are both String, while s00x, s01x and s02x are all String arrays that stay Nothing until
-    ''' assigned.
-    ''' </summary>
     Dim comanda, msg As String, s00x, s01x, s02x As String()
 
     ''' <summary>

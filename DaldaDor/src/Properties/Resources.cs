@@ -16,14 +16,8 @@ namespace DaldaDor.Properties {
     [global::System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
     internal class Resources {
         
-        /// <summary>
-        /// Created on first use and reused by every getter afterwards.
-        /// </summary>
         private static global::System.Resources.ResourceManager resourceMan;
         
-        /// <summary>
-        /// Null until set. A null culture makes lookups use the current thread's CurrentUICulture.
-        /// </summary>
         private static global::System.Globalization.CultureInfo resourceCulture;
         
         [global::System.Diagnostics.CodeAnalysis.SuppressMessageAttribute("Microsoft.Performance", "CA1811:AvoidUncalledPrivateCode")]
@@ -36,11 +30,7 @@ namespace DaldaDor.Properties {
         [global::System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Advanced)]
         internal static global::System.Resources.ResourceManager ResourceManager {
             get {
-                // Only the first call constructs the manager; later calls return the same
-                // instance.
                 if (object.ReferenceEquals(resourceMan, null)) {
-                    // The base name must equal the embedded resource name, namespace plus file
-                    // name. If they differ, lookups throw MissingManifestResourceException.
                     global::System.Resources.ResourceManager temp = new global::System.Resources.ResourceManager("DaldaDor.Properties.Resources", typeof(Resources).Assembly);
                     resourceMan = temp;
                 }
@@ -55,12 +45,9 @@ namespace DaldaDor.Properties {
         [global::System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Advanced)]
         internal static global::System.Globalization.CultureInfo Culture {
             get {
-                // Returns null unless a caller has assigned a culture.
                 return resourceCulture;
             }
             set {
-                // The field is static, so this affects every later lookup through this class on
-                // all threads.
                 resourceCulture = value;
             }
         }
@@ -70,11 +57,7 @@ namespace DaldaDor.Properties {
         /// </summary>
         internal static System.Drawing.Bitmap ac {
             get {
-                // The key must match the resx entry name exactly, because ResourceManager compares
-                // names case-sensitively by default. An unknown key makes GetObject return null.
                 object obj = ResourceManager.GetObject("ac", resourceCulture);
-                // A null result casts to null, so the property returns null for a missing key. An
-                // entry of another type throws InvalidCastException.
                 return ((System.Drawing.Bitmap)(obj));
             }
         }
@@ -84,8 +67,6 @@ namespace DaldaDor.Properties {
         /// </summary>
         internal static System.Drawing.Bitmap ac_shadow {
             get {
-                // Every getter below follows the same pattern; only the key string and the cast
-                // differ.
                 object obj = ResourceManager.GetObject("ac_shadow", resourceCulture);
                 return ((System.Drawing.Bitmap)(obj));
             }
@@ -236,8 +217,6 @@ namespace DaldaDor.Properties {
         /// </summary>
         internal static System.Drawing.Icon Gauge {
             get {
-                // Icon entries are cast to Icon, not Bitmap. Changing this entry's type in the
-                // resx requires changing this cast as well.
                 object obj = ResourceManager.GetObject("Gauge", resourceCulture);
                 return ((System.Drawing.Icon)(obj));
             }
@@ -248,7 +227,6 @@ namespace DaldaDor.Properties {
         /// </summary>
         internal static System.Drawing.Bitmap Gauge24 {
             get {
-                // Gauge24 and Gauge32 are separate Bitmap entries, independent of the Gauge icon.
                 object obj = ResourceManager.GetObject("Gauge24", resourceCulture);
                 return ((System.Drawing.Bitmap)(obj));
             }
@@ -329,7 +307,6 @@ namespace DaldaDor.Properties {
         /// </summary>
         internal static byte[] Registry_rw {
             get {
-                // Returned as raw bytes with no decoding here.
                 object obj = ResourceManager.GetObject("Registry_rw", resourceCulture);
                 return ((byte[])(obj));
             }
@@ -420,8 +397,6 @@ namespace DaldaDor.Properties {
         /// </summary>
         internal static System.Drawing.Icon DaldaDorGreen {
             get {
-                // DaldaDorGreen is an Icon, while DaldaDorGreen24 and DaldaDorGreen32
-                // are separate Bitmap entries.
                 object obj = ResourceManager.GetObject("DaldaDorGreen", resourceCulture);
                 return ((System.Drawing.Icon)(obj));
             }
@@ -452,7 +427,6 @@ namespace DaldaDor.Properties {
         /// </summary>
         internal static System.Drawing.Icon DaldaDorRed {
             get {
-                // Icon entry with no Bitmap size variants in this class.
                 object obj = ResourceManager.GetObject("DaldaDorRed", resourceCulture);
                 return ((System.Drawing.Icon)(obj));
             }
@@ -463,7 +437,6 @@ namespace DaldaDor.Properties {
         /// </summary>
         internal static System.Drawing.Icon DaldaDorYellow {
             get {
-                // Icon entry. The 24 and 32 variants below are separate Bitmap entries.
                 object obj = ResourceManager.GetObject("DaldaDorYellow", resourceCulture);
                 return ((System.Drawing.Icon)(obj));
             }
@@ -494,7 +467,6 @@ namespace DaldaDor.Properties {
         /// </summary>
         internal static System.Drawing.Icon SpeedGauge {
             get {
-                // Icon entry. SpeedGauge24 and SpeedGauge32 are separate Bitmap entries.
                 object obj = ResourceManager.GetObject("SpeedGauge", resourceCulture);
                 return ((System.Drawing.Icon)(obj));
             }
