@@ -1,6 +1,5 @@
 Imports System.Collections
 Imports Microsoft.Win32
-Imports System.Text
 
 Imports System.Net
 Imports System.Net.Sockets
@@ -142,18 +141,12 @@ Public Class GlobalSettings
     ''' </summary>
     Private Sub Find_Network_Adapters_Second()
         Dim Key, basekey As RegistryKey
-        Dim result As StringBuilder
         Dim adapterIP As String
-
-        Dim currentSpeed As Long
-        Dim maxSpeed As Long
 
         Try
             basekey = Registry.LocalMachine
-            result = New StringBuilder()
 
             adapterIP = ""
-            maxSpeed = 0
 
             Dim nics As NetworkInterface() = NetworkInterface.GetAllNetworkInterfaces()
             Dim netInterface As NetworkInterface
@@ -171,7 +164,6 @@ Public Class GlobalSettings
                     ' longest dotted IPv4 form 255.255.255.255. Longer text, as most IPv6
                     ' addresses have, is left out. Kept addresses are joined with single spaces.
                     If Not ip.Address.ToString.Length > 15 Then
-                        result.Append(ip.Address.ToString()).Append(", ")
                         adapterIP = adapterIP & " " & ip.Address.ToString
                     End If
                 Next
@@ -196,11 +188,6 @@ Public Class GlobalSettings
                     End If
 
                 End If
-
-                If result.Length > 2 Then result.Remove(result.Length - 2, 2)
-
-                currentSpeed = netInterface.Speed
-                If currentSpeed > maxSpeed Then maxSpeed = currentSpeed
 
 BYPASS:
                 ' Only interfaces with IPv4 properties are added, whatever addresses they have.
@@ -235,7 +222,7 @@ BYPASS:
         ' Rounds down to a power of 1000. For example, 100,000,000 gives Log10 8, p 6, prefix M
         ' and v 100, so the result is "100.0Mbps". 1,000,000,000 gives "1.0Gbps".
         Dim p As Integer = CInt(Math.Floor(Math.Log10(val) / 3) * 3)
-        Dim prefix As Char = prefixes(CInt((p / 3)))
+        Dim prefix As Char = prefixes(CInt(p / 3))
         Dim v As Double = val / Math.Pow(10, p)
         Return String.Format("{0:0.0}{1}{2}", v, prefix, unit)
     End Function
@@ -311,8 +298,6 @@ BYPASS:
                                     ' an absent value reads as Nothing and the adapter is skipped.
                                     Dim IPconf As String = CStr(Key.GetValue("IpConfig", New String() {Nothing})(0))
                                     If Not IPconf Is Nothing Then
-                                        Name = ""
-
                                         ' Registry.GetValue returns the default "" when the Name
                                         ' value is absent, and Nothing when the Connection key is;
                                         ' CStr takes both.
